@@ -373,7 +373,7 @@ Public Class MainForm
 
 			' Example: ...\AEC_ABCD.bgl gives AEC_ABCD.bgl, then ABCD.bgl, then ABCD. The cut is
 			' at the first dot.
-			mIcao = mPath.Substring(mPath.LastIndexOf("\") + 1)
+			mIcao = System.IO.Path.GetFileName(mPath)
 			mIcao = mIcao.Substring(4)
 			mIcao = mIcao.Substring(0, mIcao.IndexOf("."))
 
@@ -385,7 +385,7 @@ Public Class MainForm
 
 		For Each mPath In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_AEC\scenery", "AEC_*.inactive")
 
-			mIcao = mPath.Substring(mPath.LastIndexOf("\") + 1)
+			mIcao = System.IO.Path.GetFileName(mPath)
 			mIcao = mIcao.Substring(4)
 			mIcao = mIcao.Substring(0, mIcao.IndexOf("."))
 
@@ -613,7 +613,7 @@ Public Class MainForm
 
 			For Each mPath As String In System.IO.Directory.GetFiles(tPath, pLayerKey & ".bgl")
 
-				tFile = mPath.Substring(mPath.LastIndexOf("\") + 1)
+				tFile = System.IO.Path.GetFileName(mPath)
 				tFile = tFile.Substring(0, tFile.LastIndexOf("."))
 
 				tFiles.Add(mPath, tPath & "\" & tFile & ".inactive")
@@ -624,7 +624,7 @@ Public Class MainForm
 
 			For Each mPath As String In System.IO.Directory.GetFiles(tPath, pLayerKey & ".inactive")
 
-				tFile = mPath.Substring(mPath.LastIndexOf("\") + 1)
+				tFile = System.IO.Path.GetFileName(mPath)
 				tFile = tFile.Substring(0, tFile.LastIndexOf("."))
 
 				tFiles.Add(mPath, tPath & "\" & tFile & ".bgl")
