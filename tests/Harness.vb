@@ -61,8 +61,11 @@ Public Module Harness
 		End Sub
 
 		tTimer.Start()
-		pAction()
-		tTimer.Dispose()
+		Try
+			pAction()
+		Finally
+			tTimer.Dispose()
+		End Try
 
 		Return tCaptions
 
@@ -91,11 +94,19 @@ Public Module Harness
 	End Function
 
 	''' <summary>
-	''' Starts the built program as its users do, in the working folder.
+	''' Starts the built program as its users do, in the working folder, does what the test does
+	''' while it runs, and tells whether it exited within a minute. One that did not is ended.
 	''' </summary>
-	Public Function Start(ByVal pWorkingFolder As String, ByVal pArguments As String) As Process
+	Public Function Run(ByVal pWorkingFolder As String, ByVal pArguments As String, Optional ByVal pWhileRunning As Action = Nothing) As Boolean
 
-		Return Process.Start(New ProcessStartInfo(GetType(MainForm).Assembly.Location, pArguments) With {.UseShellExecute = False, .WorkingDirectory = pWorkingFolder})
+		Using tProcess As Process = Process.Start(New ProcessStartInfo(GetType(MainForm).Assembly.Location, pArguments) With {.UseShellExecute = False, .WorkingDirectory = pWorkingFolder})
+
+			If (pWhileRunning IsNot Nothing) Then pWhileRunning()
+			If (tProcess.WaitForExit(60000)) Then Return True
+			tProcess.Kill()
+			Return False
+
+		End Using
 
 	End Function
 

@@ -134,9 +134,7 @@ Public Class JobTests
 
 		Dim tWork As String = Directory.CreateDirectory(m_Pack & ".work").FullName
 
-		Using tProcess As Process = Start(tWork, "path=" & m_Pack & " enableall")
-			Assert.True(tProcess.WaitForExit(60000))
-		End Using
+		Assert.True(Run(tWork, "path=" & m_Pack & " enableall"))
 
 		Assert.False(Profile.Load(Path.Combine(tWork, "backup.dat")).Railways)
 		Assert.Empty(Directory.GetFiles(m_Pack, "*.inactive", SearchOption.AllDirectories).Where(Function(f) Not f.EndsWith("_Default.inactive")))
@@ -154,9 +152,7 @@ Public Class JobTests
 		tBackup.InactiveAecs.Add("EDDF")
 		tBackup.Save(Path.Combine(tWork, "backup.dat"))
 
-		Using tProcess As Process = Start(tWork, "path=" & m_Pack & " restore")
-			Assert.True(tProcess.WaitForExit(60000))
-		End Using
+		Assert.True(Run(tWork, "path=" & m_Pack & " restore"))
 
 		Assert.False(File.Exists(Path.Combine(tWork, "backup.dat")))
 		AssertOnDisk(CVX, "5210_RDS_Roads_Highway.bgl", "5210_RDS_RoadUnderlays_Highway.inactive", "5210_LCP_Parks.inactive")
@@ -168,10 +164,7 @@ Public Class JobTests
 	<Fact>
 	Public Sub Exit_EndsTheProgram()
 
-		Using tProcess As Process = Start(m_Pack, "")
-			Process.Start("xdotool", "search --sync --onlyvisible --name ^Exit$ mousemove --window %1 20 10 click 1").WaitForExit()
-			Assert.True(tProcess.WaitForExit(30000))
-		End Using
+		Assert.True(Run(m_Pack, "", Sub() Process.Start("xdotool", "search --sync --onlyvisible --name ^Exit$ mousemove --window %1 20 10 click 1").WaitForExit()))
 
 	End Sub
 
