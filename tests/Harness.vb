@@ -118,6 +118,10 @@ End Module
 Public MustInherit Class PackTest
 	Implements IDisposable
 
+	Protected Const CVX As String = "TELLAVIO_CVX/scenery"
+	Protected Const APT As String = "TELLAVIO_APT/scenery"
+	Protected Const AEC As String = "TELLAVIO_AEC/scenery"
+
 	Protected ReadOnly m_Pack As String = NewPack()
 	Protected m_Form As MainForm
 

@@ -4,10 +4,6 @@
 Public Class JobTests
 	Inherits PackTest
 
-	Private Const CVX As String = "TELLAVIO_CVX/scenery"
-	Private Const APT As String = "TELLAVIO_APT/scenery"
-	Private Const AEC As String = "TELLAVIO_AEC/scenery"
-
 	<Fact>
 	Public Sub Start_ReadsThePackIntoTheForm()
 

@@ -4,9 +4,6 @@
 Public Class RuleTests
 	Inherits PackTest
 
-	Private Const CVX As String = "TELLAVIO_CVX/scenery"
-	Private Const APT As String = "TELLAVIO_APT/scenery"
-
 	Private ReadOnly m_Flags As Reflection.PropertyInfo() = GetType(Profile).GetProperties().Where(Function(p) p.PropertyType Is GetType(Boolean)).ToArray()
 
 #Region " Profile "
