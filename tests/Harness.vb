@@ -8,17 +8,25 @@ Public Module Harness
 	Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Harness).Assembly.Location), "..", "..", "..", ".."))
 
 	''' <summary>
-	''' A new copy of the sample pack; the simulator's key points at stubs/Simulator.
+	''' Registers the stand-in simulator once, before the first pack. The key is flushed at once,
+	''' so that a program started next reads it.
+	''' </summary>
+	Sub New()
+
+		Using tKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Microsoft Games\Flight Simulator\10.0")
+			tKey.SetValue("SetupPath", Path.Combine(Root, "stubs", "Simulator"))
+			tKey.Flush()
+		End Using
+
+	End Sub
+
+	''' <summary>
+	''' A new copy of the sample pack.
 	''' </summary>
 	Public Function NewPack() As String
 
 		Dim tPack As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
 
-		' Flushed at once, so that a program started next reads it.
-		Using tKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Microsoft Games\Flight Simulator\10.0")
-			tKey.SetValue("SetupPath", Path.Combine(Root, "stubs", "Simulator"))
-			tKey.Flush()
-		End Using
 		Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(Path.Combine(Root, "stubs", "pack"), tPack)
 
 		Return tPack
