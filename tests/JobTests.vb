@@ -8,6 +8,8 @@ Public Class JobTests
 	Public Sub Start_ReadsThePackIntoTheForm()
 
 		File.WriteAllText(Path.Combine(m_Pack, APT, "APT_LFPG.incative"), "misnamed")
+		' A Disabled folder of another name does not stand in for the Australia CVX folder.
+		Directory.CreateDirectory(Path.Combine(m_Pack, "Disabled/FTC Australia/CVX"))
 
 		m_Form = Open(m_Pack)
 
@@ -147,6 +149,12 @@ Public Class JobTests
 
 		tBackup.InactiveAecs.Add("EDDF")
 		tBackup.Save(Path.Combine(tWork, "backup.dat"))
+
+		' A folder takes the name that the parks file is renamed to: Apply fails, the backup stays.
+		Directory.CreateDirectory(Path.Combine(m_Pack, CVX, "5210_LCP_Parks.inactive"))
+		Assert.True(Run(tWork, "path=" & m_Pack & " restore", Sub() Process.Start("xdotool", "search --sync --name ^Error!$ key --window %1 Return").WaitForExit()))
+		Assert.True(File.Exists(Path.Combine(tWork, "backup.dat")))
+		Directory.Delete(Path.Combine(m_Pack, CVX, "5210_LCP_Parks.inactive"))
 
 		Assert.True(Run(tWork, "path=" & m_Pack & " restore"))
 

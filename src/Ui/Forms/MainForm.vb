@@ -135,6 +135,10 @@ Public Class MainForm
 	''' message still shows.
 	''' </summary>
 	Private Property SilentMode As Boolean = False
+	''' <summary>
+	''' Set by each Apply: whether its renames failed and were walked back.
+	''' </summary>
+	Private Property HasApplyErr As Boolean = False
 
 #End Region
 
@@ -937,7 +941,7 @@ Public Class MainForm
 		Next
 
 		' Make sure that we have a directory for disabled items...
-		If (Not System.IO.Directory.Exists(Me.BasePath & "\Disabled\FTC Australia\CVX")) Then
+		If (Not System.IO.Directory.Exists(Me.BasePath & "\Disabled\VALNEREL Australia\CVX")) Then
 			System.IO.Directory.CreateDirectory(Me.BasePath & "\Disabled\VALNEREL Australia\CVX")
 		End If
 
@@ -970,8 +974,8 @@ Public Class MainForm
 
 		' Command-line modes run after the disk state is loaded. enableall saves the current state
 		' to backup.dat in the working directory, applies the bundled profile and exits. restore
-		' applies backup.dat if present, deletes it and exits. Without a backup it reapplies the
-		' current state, which renames nothing.
+		' applies backup.dat if present, deletes it unless Apply failed, and exits. Without a backup
+		' it reapplies the current state, which renames nothing.
 		For Each mArg As String In My.Application.CommandLineArgs
 
 			Select Case mArg.ToLower()
@@ -996,7 +1000,7 @@ Public Class MainForm
 					End If
 
 					Me.ApplyBtn_Click(Me, Nothing)
-					System.IO.File.Delete(System.IO.Directory.GetCurrentDirectory & "\backup.dat")
+					If (Not Me.HasApplyErr) Then System.IO.File.Delete(System.IO.Directory.GetCurrentDirectory & "\backup.dat")
 					Me.Close()
 					End
 
@@ -1016,6 +1020,7 @@ Public Class MainForm
 		Dim tFiles As New Dictionary(Of String, String)
 		Dim tErr As Exception = Nothing
 		Dim tHasErr As Boolean = False
+		Dim tHasRevertErr As Boolean = False
 
 		Application.UseWaitCursor = False
 		Me.Cursor = Cursors.WaitCursor
@@ -1224,6 +1229,8 @@ Public Class MainForm
 					Try
 						System.IO.File.Move(mKvp.Value, mKvp.Key)
 					Catch ex2 As Exception
+						' A source that still exists was never moved; one that is gone stays renamed.
+						If (Not System.IO.File.Exists(mKvp.Key)) Then tHasRevertErr = True
 					End Try
 
 				End If
@@ -1241,6 +1248,7 @@ Public Class MainForm
 
 		Application.UseWaitCursor = False
 		Me.Cursor = Cursors.Default
+		Me.HasApplyErr = tHasErr
 
 		If (tHasErr = False) Then
 
@@ -1248,7 +1256,7 @@ Public Class MainForm
 
 		Else
 
-			MessageBox.Show("An error occured (" & tErr.GetType.Name & ": " & tErr.Message & "). No changes were made!", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			MessageBox.Show("An error occured (" & tErr.GetType.Name & ": " & tErr.Message & "). " & If(tHasRevertErr, "Some changes could not be undone!", "No changes were made!"), "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 		End If
 
