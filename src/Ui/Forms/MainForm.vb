@@ -653,20 +653,20 @@ Public Class MainForm
 
 		If (pNewStatus) Then
 
-			For Each tIcao As String In Me.GetValnerelAustraliaTiles()
+			For Each tTile As String In Me.GetValnerelAustraliaTiles()
 
 				' Get CVX files...
-				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_CVX\scenery", tIcao & "_*.*")
+				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_CVX\scenery", tTile & "_*.*")
 					tFiles.Add(mPath, Me.BasePath & "\Disabled\VALNEREL Australia\CVX\" & System.IO.Path.GetFileName(mPath))
 				Next
 
 				' Get OBJ files...
-				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_OBJ\scenery", tIcao & "_*.*")
+				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_OBJ\scenery", tTile & "_*.*")
 					tFiles.Add(mPath, Me.BasePath & "\Disabled\VALNEREL Australia\OBJ\" & System.IO.Path.GetFileName(mPath))
 				Next
 
 				' Get EXX files...
-				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_EXX\scenery", tIcao & "_*.*")
+				For Each mPath As String In System.IO.Directory.GetFiles(Me.BasePath & "\TELLAVIO_EXX\scenery", tTile & "_*.*")
 					tFiles.Add(mPath, Me.BasePath & "\Disabled\VALNEREL Australia\EXX\" & System.IO.Path.GetFileName(mPath))
 				Next
 
@@ -1345,14 +1345,13 @@ Public Class MainForm
 		Dim tGuid As Guid = Guid.NewGuid()
 		Dim tPath As String = String.Empty
 		Dim tWorkingDirectory As String = System.IO.Directory.GetCurrentDirectory & "\Temp"
-		Dim tScenery As String = String.Empty
+		Dim tArguments As String = String.Empty
 		Dim tRemoveFiles As New List(Of String)
-		Dim tRestoreFiles As New Dictionary(Of String, Boolean)
 		Dim tCandidates As New List(Of String)
 		Dim tResults As IEnumerable(Of String)
 		Dim tFinalResults As New List(Of String)
 		Dim tRenames As New Dictionary(Of String, String)
-		Dim tAiroutListFile As String = tWorkingDirectory & "\icaos.txt"
+		Dim tIcaoListFile As String = tWorkingDirectory & "\icaos.txt"
 
 		If (Me.Aec_AutoSimulatorFld.SelectedItem Is Nothing) Then
 
@@ -1382,16 +1381,15 @@ Public Class MainForm
 		tPath = CType(Me.Aec_AutoSimulatorFld.SelectedItem, ListItem).Path
 
 		' Build arguments for Better Runways utility.
-		tScenery = CType(Me.Aec_AutoSimulatorFld.SelectedItem, ListItem).Slug & " """ & tPath & """"
+		tArguments = CType(Me.Aec_AutoSimulatorFld.SelectedItem, ListItem).Slug & " """ & tPath & """"
 
 		' 1. Remove old list of ICAOs.
 
-		tRemoveFiles.Add(tWorkingDirectory & "\icaos.txt")
+		tRemoveFiles.Add(tIcaoListFile)
 
 		' A list left by an earlier run is deleted, so the wait loop cannot stop on stale output.
 		' The Temp folder was created above, and File.Delete needs that folder to exist.
 		For Each tItem As String In tRemoveFiles
-			tRestoreFiles.Add(tItem, System.IO.File.Exists(tItem))
 			System.IO.File.Delete(tItem)
 		Next
 
@@ -1408,7 +1406,7 @@ Public Class MainForm
 			' The utility is written under a new GUID name each run, so an older copy in Temp is
 			' never overwritten.
 			tProcess.StartInfo.FileName = tWorkingDirectory & "\" & tGuid.ToString & ".exe"
-			tProcess.StartInfo.Arguments = tScenery
+			tProcess.StartInfo.Arguments = tArguments
 			tProcess.StartInfo.UseShellExecute = False
 			tProcess.StartInfo.WorkingDirectory = tWorkingDirectory
 			tProcess.StartInfo.CreateNoWindow = True
@@ -1418,7 +1416,7 @@ Public Class MainForm
 			' before it is fully written.
 			Do
 
-				If (System.IO.File.Exists(tAiroutListFile)) Then Exit Do
+				If (System.IO.File.Exists(tIcaoListFile)) Then Exit Do
 				If (tProcess.HasExited) Then Exit Do
 
 				Application.DoEvents()
@@ -1434,7 +1432,7 @@ Public Class MainForm
 			' Gives the utility a second to finish writing the list. If it is still missing or
 			' locked, ReadAllLines throws and the catch below undoes the APT renames.
 			Threading.Thread.Sleep(1000)
-			tCandidates = File.ReadAllLines(tAiroutListFile).ToList()
+			tCandidates = File.ReadAllLines(tIcaoListFile).ToList()
 
 		Catch ex As Exception
 
@@ -1464,7 +1462,7 @@ Public Class MainForm
 		End Try
 
 		' Get airports that exist in the current pack...
-		tResults = New List(Of String)(Directory.GetFiles(Path.Combine(Me.BasePath, "TELLAVIO_APT", "scenery"))) _
+		tResults = Directory.GetFiles(Path.Combine(Me.BasePath, "TELLAVIO_APT", "scenery")) _
 			.Select(Function(f) Path.GetFileName(f)) _
 			.Where(Function(s) Not s.Contains(".inactive")) _
 			.Where(Function(s) s.Contains("APT")) _
