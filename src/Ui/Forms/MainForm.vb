@@ -490,8 +490,8 @@ Public Class MainForm
 
 		Select Case pLayerType.ToLower()
 
-			Case "obj" : Return Me.BasePath & "\TELLAVIO_OBJ\scenery"
-			Case "cvx" : Return Me.BasePath & "\TELLAVIO_CVX\scenery"
+			Case TYPE_OBJ : Return Me.BasePath & "\TELLAVIO_OBJ\scenery"
+			Case TYPE_CVX : Return Me.BasePath & "\TELLAVIO_CVX\scenery"
 
 		End Select
 
@@ -1625,7 +1625,7 @@ Public Class MainForm
 
 		If (Not tMode) Then
 
-			Me.Transportation_Railways_UnderlaysFld.Checked = tMode
+			Me.Transportation_Railways_UnderlaysFld.Checked = False
 			Me.Transportation_Railways_BridgesFld.Checked = False
 			Me.Transportation_Railways_TunnelExitsFld.Checked = False
 
