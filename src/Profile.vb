@@ -57,9 +57,9 @@ Public Class Profile
   ''' </summary>
   Public Sub Save(ByVal pFilePath As String)
     ' Create a prepared XmlDocument.
-    Dim doc As [XmlDocument] = New XmlDocument()
-    Dim rootElement As [XmlElement] = Nothing
-    Dim inactiveAecElement As [XmlElement] = Nothing
+    Dim doc As XmlDocument = New XmlDocument()
+    Dim rootElement As XmlElement = Nothing
+    Dim inactiveAecElement As XmlElement = Nothing
 
     ' ROOT.
     rootElement = doc.CreateElement("VectorProfile")
@@ -103,9 +103,9 @@ Public Class Profile
 
       ' Codes are written in list order, one InactiveAec element each, with no removal of
       ' duplicates.
-      For Each AECODE As String In InactiveAecs
+      For Each icaoCode As String In InactiveAecs
         inactiveAecElement = doc.CreateElement("InactiveAec")
-        inactiveAecElement.SetAttribute("IcaoCode", AECODE)
+        inactiveAecElement.SetAttribute("IcaoCode", icaoCode)
         .AppendChild(inactiveAecElement)
       Next
 
@@ -122,8 +122,8 @@ Public Class Profile
   ''' </summary>
   Public Shared Function Load(ByVal pFilePath As String) As Profile
     Dim profileInstance As New Profile
-    Dim doc As [XmlDocument] = New XmlDocument()
-    Dim rootElement As [XmlElement] = Nothing
+    Dim doc As XmlDocument = New XmlDocument()
+    Dim rootElement As XmlElement = Nothing
 
     ' Do not resolve external entities.
     doc.XmlResolver = Nothing
