@@ -84,7 +84,7 @@ Partial Class MainForm
         Me.Aec_ActiveLst = New System.Windows.Forms.ListBox()
         Me.MainTab_SettingsTpg = New System.Windows.Forms.TabPage()
         Me.MainTab_SettingsTpg_ValnerelAuRegionFld = New System.Windows.Forms.CheckBox()
-        Me.Label2 = New System.Windows.Forms.Label()
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl = New System.Windows.Forms.Label()
         Me.StatusPbr = New System.Windows.Forms.ProgressBar()
         Me.SaveProfileBtn = New System.Windows.Forms.Button()
         Me.LoadProfileBtn = New System.Windows.Forms.Button()
@@ -804,7 +804,7 @@ Partial Class MainForm
         'MainTab_SettingsTpg
         '
         Me.MainTab_SettingsTpg.Controls.Add(Me.MainTab_SettingsTpg_ValnerelAuRegionFld)
-        Me.MainTab_SettingsTpg.Controls.Add(Me.Label2)
+        Me.MainTab_SettingsTpg.Controls.Add(Me.MainTab_SettingsTpg_AddOnsTopicLbl)
         Me.MainTab_SettingsTpg.Location = New System.Drawing.Point(4, 29)
         Me.MainTab_SettingsTpg.Name = "MainTab_SettingsTpg"
         Me.MainTab_SettingsTpg.Padding = New System.Windows.Forms.Padding(10)
@@ -824,16 +824,16 @@ Partial Class MainForm
         Me.MainTab_SettingsTpg_ValnerelAuRegionFld.Text = "I have VALNEREL Australia installed."
         Me.MainTab_SettingsTpg_ValnerelAuRegionFld.UseVisualStyleBackColor = True
         '
-        'Label2
+        'MainTab_SettingsTpg_AddOnsTopicLbl
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.SystemColors.HotTrack
-        Me.Label2.Location = New System.Drawing.Point(9, 10)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(71, 20)
-        Me.Label2.TabIndex = 13
-        Me.Label2.Text = "Add-Ons"
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.AutoSize = True
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.ForeColor = System.Drawing.SystemColors.HotTrack
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.Location = New System.Drawing.Point(9, 10)
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.Name = "MainTab_SettingsTpg_AddOnsTopicLbl"
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.Size = New System.Drawing.Size(71, 20)
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.TabIndex = 13
+        Me.MainTab_SettingsTpg_AddOnsTopicLbl.Text = "Add-Ons"
         '
         'StatusPbr
         '
@@ -990,6 +990,6 @@ Partial Class MainForm
 	Friend WithEvents OpenDlg As System.Windows.Forms.OpenFileDialog
 	Friend WithEvents MainTab_SettingsTpg As System.Windows.Forms.TabPage
 	Friend WithEvents MainTab_SettingsTpg_ValnerelAuRegionFld As CheckBox
-	Friend WithEvents Label2 As Label
+	Friend WithEvents MainTab_SettingsTpg_AddOnsTopicLbl As Label
 End Class
 End Namespace
